@@ -3,6 +3,9 @@ Imports System.Web.UI
 Partial Class error_insufficientpermissions3
     Inherits System.Web.UI.Page
 
+    ' Mono's System.Web has no Control.ValidateRequestMode, so the generated page's FrameworkInitialize sets
+    ' this one.
+    Public Shadows Property ValidateRequestMode As ValidateRequestMode
 
     Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Page.IsPostBack = False Then

@@ -1,6 +1,7 @@
 Namespace ASP
 Partial Public Class error_insufficientpermissions3_aspx
     Inherits Global.error_insufficientpermissions3
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -52,7 +53,7 @@ Partial Public Class error_insufficientpermissions3_aspx
         Dim literal As New System.Web.UI.WebControls.Literal()
         ' The litHead field points at this instance, so text set on it by page code goes into the
         ' head.
-        litHead = literal
+        MyBase.litHead = literal
         literal.ID = "litHead"
         Return literal
     End Function
@@ -71,7 +72,7 @@ Partial Public Class error_insufficientpermissions3_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlHead1() As System.Web.UI.HtmlControls.HtmlHead
         Dim head As New System.Web.UI.HtmlControls.HtmlHead("head")
-        Head1 = head
+        MyBase.Head1 = head
         head.ID = "Head1"
         ' The head children render in the order added: stylesheet, title, litHead, then the code
         ' block.
@@ -101,7 +102,7 @@ Partial Public Class error_insufficientpermissions3_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlImage2() As System.Web.UI.WebControls.Image
         Dim image As New System.Web.UI.WebControls.Image()
-        Image2 = image
+        MyBase.Image2 = image
         ' The skin is applied before the explicit properties, so the values set below override any
         ' skin values.
         image.ApplyStyleSheetSkin(Me)
@@ -225,7 +226,7 @@ Partial Public Class error_insufficientpermissions3_aspx
         Dim div As New System.Web.UI.HtmlControls.HtmlGenericControl("div")
         ' The field is set to this div so page code can reach it, for example to hide the request
         ' choice. The contact advice in RequestListAccessDiv2 stays separate from it.
-        RequestListAccessDiv1 = div
+        MyBase.RequestListAccessDiv1 = div
         div.ID = "RequestListAccessDiv1"
         Dim combo As Telerik.Web.UI.RadComboBox
         Dim parser As System.Web.UI.IParserAccessor = div
@@ -239,7 +240,7 @@ Partial Public Class error_insufficientpermissions3_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlRequestListAccessDiv2() As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim div As New System.Web.UI.HtmlControls.HtmlGenericControl("div")
-        RequestListAccessDiv2 = div
+        MyBase.RequestListAccessDiv2 = div
         div.ID = "RequestListAccessDiv2"
         Dim parser As System.Web.UI.IParserAccessor = div
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                If you believe should already have access to this Password List, please contact one of your Security Administrators of Passwordstate to investigate." & vbCrLf & "            "))
@@ -284,7 +285,7 @@ Partial Public Class error_insufficientpermissions3_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
         Dim form As New System.Web.UI.HtmlControls.HtmlForm()
-        form1 = form
+        MyBase.form1 = form
         form.ID = "form1"
         Dim scriptManager As Telerik.Web.UI.RadScriptManager
         Dim panel As Telerik.Web.UI.RadAjaxPanel
