@@ -3,7 +3,7 @@ Namespace Passwordstate
         ' The name of the list with this ID in App_Data/Data.xml, or "" when the ID is missing or names no list.
         Public Shared Function ReturnPasswordListNameWithoutPermissionCheck(passwordListID As Object) As String
             For Each list As XElement In XDocument.Load(HostingEnvironment.MapPath("~/App_Data/Data.xml")).Root.Elements("PasswordList")
-                If passwordListID IsNot Nothing AndAlso list.@ID = passwordListID.ToString() Then Return list.@Name
+                If list.@ID = CStr(passwordListID) Then Return list.@Name
             Next
             Return ""
         End Function
