@@ -29,9 +29,9 @@ Partial Class error_insufficientpermissions3
                 ' Relies on item order in the combo box markup: indices 2 to 4 are disabled by
                 ' position, so reordering or inserting items changes which options a passive node
                 ' turns off.
-                CType(MainNavActions.Items(2), Telerik.Web.UI.ControlItem).Enabled = False
-                CType(MainNavActions.Items(3), Telerik.Web.UI.ControlItem).Enabled = False
-                CType(MainNavActions.Items(4), Telerik.Web.UI.ControlItem).Enabled = False
+                MainNavActions.Items(2).Enabled = False
+                MainNavActions.Items(3).Enabled = False
+                MainNavActions.Items(4).Enabled = False
             End If
         End If
     End Sub

@@ -14,14 +14,10 @@ Namespace Telerik.Web.UI
         Inherits Panel
     End Class
 
-    Public Class ControlItem
-        Inherits WebControl
-    End Class
-
     ' An option of the drop-down. Items are child controls of their combo box, so what the page sets on
     ' them, such as Enabled, is kept in view state across postbacks.
     Public Class RadComboBoxItem
-        Inherits ControlItem
+        Inherits WebControl
 
         Public Property Text As String = ""
         Public Property Value As String = ""
