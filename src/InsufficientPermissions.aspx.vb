@@ -45,22 +45,19 @@ Partial Class error_insufficientpermissions3
 
         If MainNavActions.SelectedValue = "ViewAccess" Then
             Session("RA_Permissions") = "V"
-            Dim JavaScript As String = "openRequestScreen();"
             ' Every branch uses the same key, so at most one open script is registered per
             ' postback.
-            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", JavaScript.ToString, True)
+            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", "openRequestScreen();", True)
         End If
 
         If MainNavActions.SelectedValue = "ModifyAccess" Then
             Session("RA_Permissions") = "M"
-            Dim JavaScript As String = "openRequestScreen();"
-            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", JavaScript.ToString, True)
+            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", "openRequestScreen();", True)
         End If
 
         If MainNavActions.SelectedValue = "AdminAccess" Then
             Session("RA_Permissions") = "A"
-            Dim JavaScript As String = "openRequestScreen();"
-            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", JavaScript.ToString, True)
+            ScriptManager.RegisterStartupScript(Page, Page.GetType(), "MyJavaScript", "openRequestScreen();", True)
         End If
     End Sub
 End Class
